@@ -34,7 +34,7 @@ Partial Public Class Form1
     Friend WithEvents NumericUpDown50 As System.Windows.Forms.NumericUpDown
 
     Dim FilePath As String
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         'Set Login
         Dim ForUsername As String = Path.GetTempPath()
         If System.IO.File.Exists(ForUsername & "\UsernameveldaLia.dat") Then
