@@ -34,6 +34,7 @@ Partial Public Class Form1
     Friend WithEvents NumericUpDown50 As System.Windows.Forms.NumericUpDown
 
     Dim FilePath As String
+    Dim ForumUrl As String = If(Environment.GetEnvironmentVariable("FORUM_URL"), "http://www.veldalia.com/forums/")
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         'Set Login
         Dim ForUsername As String = Path.GetTempPath()
@@ -60,7 +61,7 @@ Partial Public Class Form1
                 StrikesLabel.ForeColor = Color.Orange
                 MsgBox("Hello " & UsernameTextBox.Text & ", If you have forgotten your username or password, you can request to have your username emailed to you and to reset your password")
                 Dim Login As New Process
-                Login.StartInfo.FileName = "http://www.veldalia.com/forums/login.php?do=lostpw"
+                Login.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
                 Login.Start()
             ElseIf StrikesLabel.Text = 4 Then
                 StrikesLabel.ForeColor = Color.OrangeRed
@@ -69,7 +70,7 @@ Partial Public Class Form1
                 StrikesLabel.ForeColor = Color.Red
                 MsgBox("Hello " & UsernameTextBox.Text & ", You have used up your failed login quota! Please wait 15 minutes before trying again. Don't forget that the password is case sensitive.")
                 Dim Login As New Process
-                Login.StartInfo.FileName = "http://www.veldalia.com/forums/login.php?do=lostpw"
+                Login.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
                 Login.Start()
                 End
             End If
@@ -80,7 +81,7 @@ Partial Public Class Form1
         Dim AllowLogin As Boolean = False
         Dim LoginString As String = "vb_login_username=" & Username & "&vb_login_password=&s=&do=login&vb_login_md5password=" & Password & "&vb_login_md5password_utf=" & Password
         Try
-            Dim request As HttpWebRequest = WebRequest.Create("http://www.veldalia.com/forums/login.php?do=login")
+            Dim request As HttpWebRequest = WebRequest.Create(ForumUrl & "login.php?do=login")
             request.Method = "POST"
             request.ContentType = "application/x-www-form-urlencoded"
             request.UserAgent = "-- vBulletin Vaidation  --"
