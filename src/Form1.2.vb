@@ -237,18 +237,18 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCDE4
-            Me.NumericUpDown16.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCDE4
+            Me.NumericUpDown16.Value = xbReader.ReadInt32()
             Me.NumericUpDown16.Enabled = True
         Catch ex As Exception
-
+            Me.NumericUpDown16.Enabled = False
         End Try
 
 
         Try
 
-            PS2Reader.Position = &HCE14 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown17.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE14 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown17.Value = xbReader.ReadInt32()
             Me.NumericUpDown17.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown17.Enabled = False
@@ -258,8 +258,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCDD0 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown18.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCDD0 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown18.Value = xbReader.ReadInt32()
             Me.NumericUpDown18.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown18.Enabled = False
@@ -267,8 +267,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE18 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown19.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE18 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown19.Value = xbReader.ReadInt32()
             Me.NumericUpDown19.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown19.Enabled = False
@@ -277,8 +277,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCDD8 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown20.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCDD8 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown20.Value = xbReader.ReadInt32()
             Me.NumericUpDown20.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown20.Enabled = False
@@ -287,8 +287,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE0C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown21.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE0C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown21.Value = xbReader.ReadInt32()
             Me.NumericUpDown21.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown21.Enabled = False
@@ -296,8 +296,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCDFC 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown22.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCDFC 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown22.Value = xbReader.ReadInt32()
             Me.NumericUpDown22.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown22.Enabled = False
@@ -306,8 +306,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCDF8 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown23.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCDF8 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown23.Value = xbReader.ReadInt32()
             Me.NumericUpDown23.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown23.Enabled = False
@@ -316,8 +316,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE00 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown24.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE00 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown24.Value = xbReader.ReadInt32()
             Me.NumericUpDown24.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown24.Enabled = False
@@ -326,8 +326,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE08 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown25.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE08 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown25.Value = xbReader.ReadInt32()
             Me.NumericUpDown25.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown25.Enabled = False
@@ -336,8 +336,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE04 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown26.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE04 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown26.Value = xbReader.ReadInt32()
             Me.NumericUpDown26.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown26.Enabled = False
@@ -466,8 +466,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE54 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown39.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE54 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown39.Value = xbReader.ReadInt32()
             Me.NumericUpDown39.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown39.Enabled = False
@@ -476,8 +476,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE5C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown40.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE5C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown40.Value = xbReader.ReadInt32()
             Me.NumericUpDown40.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown40.Enabled = False
@@ -486,8 +486,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE64 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown41.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE64 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown41.Value = xbReader.ReadInt32()
             Me.NumericUpDown41.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown41.Enabled = False
@@ -496,8 +496,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE6C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown42.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE6C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown42.Value = xbReader.ReadInt32()
             Me.NumericUpDown42.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown42.Enabled = False
@@ -506,8 +506,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE74 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown43.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE74 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown43.Value = xbReader.ReadInt32()
             Me.NumericUpDown43.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown43.Enabled = False
@@ -516,8 +516,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE7C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown44.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE7C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown44.Value = xbReader.ReadInt32()
             Me.NumericUpDown44.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown44.Enabled = False
@@ -526,8 +526,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE84 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown45.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE84 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown45.Value = xbReader.ReadInt32()
             Me.NumericUpDown45.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown45.Enabled = False
@@ -536,8 +536,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE8C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown46.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE8C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown46.Value = xbReader.ReadInt32()
             Me.NumericUpDown46.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown46.Enabled = False
@@ -546,8 +546,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE94 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown47.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE94 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown47.Value = xbReader.ReadInt32()
             Me.NumericUpDown47.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown47.Enabled = False
@@ -556,8 +556,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCE9C 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown48.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCE9C 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown48.Value = xbReader.ReadInt32()
             Me.NumericUpDown48.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown48.Enabled = False
@@ -566,8 +566,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCEA4 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown49.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCEA4 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown49.Value = xbReader.ReadInt32()
             Me.NumericUpDown49.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown49.Enabled = False
@@ -575,8 +575,8 @@ Partial Public Class Form1
 
         Try
 
-            PS2Reader.Position = &HCEAC 'Should be no stoppage with PS2, shows 0 value
-            Me.NumericUpDown50.Value = PS2Reader.ReadInt32()
+            xbReader.Position = &HCEAC 'Should be no stoppage with PS2, shows 0 value
+            Me.NumericUpDown50.Value = xbReader.ReadInt32()
             Me.NumericUpDown50.Enabled = True
         Catch ex As Exception
             Me.NumericUpDown50.Enabled = False
