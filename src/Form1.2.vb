@@ -591,6 +591,32 @@ Partial Public Class Form1
 
     End Sub
 
+    Public Sub WritestatsGameStats(ByVal FilePath As String)
+
+        Dim PS2Writer As New PackageIO.Writer(FilePath, PackageIO.Endian.Little) 'Little Endian file (stats/statsgamestats)
+        Dim xbWriter As New PackageIO.Writer(FilePath, PackageIO.Endian.Big) 'Big Endian file (stats/statsgamestats)
+
+        'each box goes back where ReadstatsGameStats read it from, in the same byte order
+        WriteBoxes(PS2Writer, {NumericUpDown1, NumericUpDown2, NumericUpDown3, NumericUpDown4, NumericUpDown5, NumericUpDown6, NumericUpDown7, NumericUpDown8, NumericUpDown9, NumericUpDown10, NumericUpDown11, NumericUpDown12, NumericUpDown13, NumericUpDown14, NumericUpDown15, NumericUpDown27, NumericUpDown28, NumericUpDown29, NumericUpDown30, NumericUpDown31, NumericUpDown32, NumericUpDown33, NumericUpDown34, NumericUpDown35, NumericUpDown36, NumericUpDown37, NumericUpDown38},
+                   {&H766D8, &H766DC, &H766E0, &H766E4, &H6298, &H62C8, &H6284, &H62CC, &H628C, &H62AC, &H62B0, &H62B8, &H62BC, &H62B4, &H62C0, &H6308, &H6310, &H6318, &H6320, &H6328, &H6330, &H6338, &H6340, &H6348, &H6350, &H6358, &H6360})
+        WriteBoxes(xbWriter, {NumericUpDown16, NumericUpDown17, NumericUpDown18, NumericUpDown19, NumericUpDown20, NumericUpDown21, NumericUpDown22, NumericUpDown23, NumericUpDown24, NumericUpDown25, NumericUpDown26, NumericUpDown39, NumericUpDown40, NumericUpDown41, NumericUpDown42, NumericUpDown43, NumericUpDown44, NumericUpDown45, NumericUpDown46, NumericUpDown47, NumericUpDown48, NumericUpDown49, NumericUpDown50},
+                   {&HCDE4, &HCE14, &HCDD0, &HCE18, &HCDD8, &HCE0C, &HCDFC, &HCDF8, &HCE00, &HCE08, &HCE04, &HCE54, &HCE5C, &HCE64, &HCE6C, &HCE74, &HCE7C, &HCE84, &HCE8C, &HCE94, &HCE9C, &HCEA4, &HCEAC})
+
+        PS2Writer.Close(True, True)
+        xbWriter.Close(True, True)
+
+    End Sub
+
+    'A disabled box was not read from the file, so it is not written either.
+    Private Sub WriteBoxes(ByVal Writer As PackageIO.Writer, ByVal Boxes As NumericUpDown(), ByVal Offsets As Integer())
+        For i As Integer = 0 To Boxes.Length - 1
+            If Boxes(i).Enabled Then
+                Writer.Position = Offsets(i)
+                Writer.WriteInt32(Boxes(i).Value)
+            End If
+        Next
+    End Sub
+
 
 
 End Class

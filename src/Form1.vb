@@ -355,4 +355,7 @@ Partial Public Class Form1
             ReadstatsGameStats(FilePath)
         End If
     End Sub
+    Private Sub SaveButton_Click(sender As System.Object, e As System.EventArgs) Handles SaveButton.Click
+        WritestatsGameStats(FilePath)
+    End Sub
 End Class

@@ -42,4 +42,29 @@ Public Class StatsTests
             Assert.All({Form.NumericUpDown1, Form.NumericUpDown2, Form.NumericUpDown3, Form.NumericUpDown4}, Sub(Box) Assert.False(Box.Enabled))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SaveWritesEditedValuesInTheirByteOrderAndNothingElse()
+        Dim FilePath As String = StatsFile(&H76700, False, New Dictionary(Of Integer, Integer) From {{&H6298, 7}, {&HCDE4, 0}})
+        Dim Expected As Byte() = File.ReadAllBytes(FilePath)
+        Using Form As New Form1()
+            Form.ReadstatsGameStats(FilePath)
+            Form.NumericUpDown5.Value = 4242
+            Form.NumericUpDown16.Value = 1000
+            Form.WritestatsGameStats(FilePath)
+        End Using
+        InOrder(4242, False).CopyTo(Expected, &H6298)
+        InOrder(1000, True).CopyTo(Expected, &HCDE4)
+        Assert.Equal(Expected, File.ReadAllBytes(FilePath))
+    End Sub
+
+    <Fact>
+    Public Sub SaveSkipsBoxesPastTheEndOfTheFile()
+        Dim FilePath As String = StatsFile(&H100, False, New Dictionary(Of Integer, Integer))
+        Using Form As New Form1()
+            Form.ReadstatsGameStats(FilePath)
+            Form.WritestatsGameStats(FilePath)
+        End Using
+        Assert.Equal(&H100L, New FileInfo(FilePath).Length)
+    End Sub
 End Class
