@@ -1,5 +1,3 @@
-Imports System.Net
-
 Public Class LoginTests
     'The forum stand-in, on a free port of this machine, with one account in group 9 (Vip Member).
     Shared Sub New()

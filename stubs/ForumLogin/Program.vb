@@ -1,10 +1,6 @@
 'Stand-in for the forum's sign-in page (login.php) on 127.0.0.1, for runs and tests on this machine.
 'Arguments: the port, then accounts as name:password:group. It checks the MD5 of the password
 'for real and answers only for the accounts it was given. It runs until stopped.
-Imports System.Net
-Imports System.Security.Cryptography
-Imports System.Text
-Imports System.Web
 
 Public Module Program
     Sub Main(ByVal args As String())

@@ -1,6 +1,5 @@
 'Small working replacement for the outside PackageIO library (not served by NuGet):
 'only the members that src/Form1.2.vb calls, reading and writing Int32 values in a chosen byte order.
-Imports System.IO
 
 Public Enum Endian
     Little
