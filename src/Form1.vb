@@ -44,7 +44,8 @@ Partial Public Class Form1
     End Sub
     'BEGIN LOGIN
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
-        Dim GoodLogin As Boolean = Login(UsernameTextBox.Text, PasswordTextBox.Text)
+        Dim GoodLogin = Login(UsernameTextBox.Text, PasswordTextBox.Text)
+        If GoodLogin Is Nothing Then Exit Sub 'no answer from the forum (its error was shown): no strike
         If GoodLogin Then
             Application.DoEvents()
             If UsernameLabel.Text = "" Then
@@ -79,7 +80,7 @@ Partial Public Class Form1
     Public Function Login(Username As String, Password As String)
         Password = MD5(Password)
         Dim AllowLogin As Boolean = False
-        Dim LoginString As String = "vb_login_username=" & Username & "&vb_login_password=&s=&do=login&vb_login_md5password=" & Password & "&vb_login_md5password_utf=" & Password
+        Dim LoginString As String = "vb_login_username=" & WebUtility.UrlEncode(Username) & "&vb_login_password=&s=&do=login&vb_login_md5password=" & Password & "&vb_login_md5password_utf=" & Password
         Try
             Dim request As HttpWebRequest = WebRequest.Create(ForumUrl & "login.php?do=login")
             request.Method = "POST"
@@ -323,6 +324,7 @@ Partial Public Class Form1
             resp.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error veldalia Login!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If Not AllowLogin Then Return Nothing
         End Try
         Return AllowLogin
     End Function
