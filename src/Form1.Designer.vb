@@ -2,7 +2,7 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer: it lays out the controls that Form1.vb and Form1.2.vb declare.
+    'Required by the Windows Form Designer: it lays out the controls that Form1.vb and Form1.GameStats.vb declare.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.LoginInfoPanel = New System.Windows.Forms.Panel()

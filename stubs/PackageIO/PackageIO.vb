@@ -1,5 +1,5 @@
 'Small working replacement for the outside PackageIO library (not served by NuGet):
-'only the members that src/Form1.2.vb calls, reading and writing Int32 values in a chosen byte order.
+'only the members that src/Form1.GameStats.vb calls, reading and writing Int32 values in a chosen byte order.
 
 Public Enum Endian
     Little
