@@ -61,18 +61,18 @@ Partial Public Class Form1
             If StrikesLabel.Text = 2 Then
                 StrikesLabel.ForeColor = Color.Orange
                 MsgBox("Hello " & UsernameTextBox.Text & ", If you have forgotten your username or password, you can request to have your username emailed to you and to reset your password")
-                Dim Login As New Process
-                Login.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
-                Login.Start()
+                Dim LostPasswordPage As New Process
+                LostPasswordPage.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
+                LostPasswordPage.Start()
             ElseIf StrikesLabel.Text = 4 Then
                 StrikesLabel.ForeColor = Color.OrangeRed
                 MsgBox("Hello " & UsernameTextBox.Text & ", You have used up 4/5 of your failed login quota!")
             ElseIf StrikesLabel.Text = 5 Then
                 StrikesLabel.ForeColor = Color.Red
                 MsgBox("Hello " & UsernameTextBox.Text & ", You have used up your failed login quota! Please wait 15 minutes before trying again. Don't forget that the password is case sensitive.")
-                Dim Login As New Process
-                Login.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
-                Login.Start()
+                Dim LostPasswordPage As New Process
+                LostPasswordPage.StartInfo.FileName = ForumUrl & "login.php?do=lostpw"
+                LostPasswordPage.Start()
                 End
             End If
         End If
@@ -344,7 +344,7 @@ Partial Public Class Form1
         Return ciphertext
     End Function
     'END LOGIN
-    Private Sub DarkMatterButton1_Click(sender As System.Object, e As System.EventArgs) Handles OpenButton.Click
+    Private Sub OpenButton_Click(sender As System.Object, e As System.EventArgs) Handles OpenButton.Click
         Dim NewDialog As New OpenFileDialog
         NewDialog.Title = "Open Your Extracted File"
         If NewDialog.ShowDialog() = DialogResult.OK Then
