@@ -328,20 +328,20 @@ Partial Public Class Form1
         End Try
         Return AllowLogin
     End Function
-    Function MD5(number As String) As String
-        Dim Value1 As ASCIIEncoding = New ASCIIEncoding
-        Dim mybyte As Byte()
-        Dim mybyte2 As Byte()
+    Function MD5(Input As String) As String
+        Dim Ascii As ASCIIEncoding = New ASCIIEncoding
+        Dim HashBytes As Byte()
+        Dim InputBytes As Byte()
 
-        Dim ciphertext As String = String.Empty
-        mybyte2 = Value1.GetBytes(number)
+        Dim HexHash As String = String.Empty
+        InputBytes = Ascii.GetBytes(Input)
         Dim myMD5 As New MD5CryptoServiceProvider
-        mybyte = myMD5.ComputeHash(mybyte2)
-        Dim byte1 As Byte
-        For Each byte1 In mybyte
-            ciphertext += byte1.ToString("x2")
+        HashBytes = myMD5.ComputeHash(InputBytes)
+        Dim HashByte As Byte
+        For Each HashByte In HashBytes
+            HexHash += HashByte.ToString("x2")
         Next
-        Return ciphertext
+        Return HexHash
     End Function
     'END LOGIN
     Private Sub OpenButton_Click(sender As System.Object, e As System.EventArgs) Handles OpenButton.Click
